@@ -41,7 +41,7 @@ Partial Public Class Form1
                 ' XmlSerializer writes every public read/write member of AppConfig. Renaming or
                 ' removing one changes the XML element names that older files contain.
                 Using writer As New StreamWriter(dialog.FileName)
-                    Dim serializer As New Xml.Serialization.XmlSerializer(GetType(AppConfig))
+                    Dim serializer As New System.Xml.Serialization.XmlSerializer(GetType(AppConfig))
                     serializer.Serialize(writer, config)
                 End Using
             End If
@@ -106,7 +106,9 @@ Partial Public Class Form1
                 If PictureBoxLogo.Image IsNot Nothing Then
                     ' The form picture is re-encoded as PNG. ScaleToFit keeps its aspect ratio
                     ' inside 95 x 70 points.
-                    Dim logoPdf As Image = Image.GetInstance(PictureBoxLogo.Image, System.Drawing.Imaging.ImageFormat.Png)
+                    Dim fluxLogo As New MemoryStream()
+                    PictureBoxLogo.Image.Save(fluxLogo, System.Drawing.Imaging.ImageFormat.Png)
+                    Dim logoPdf As Image = Image.GetInstance(fluxLogo.ToArray())
                     logoPdf.ScaleToFit(95, 70)
                     celluleGauche.AddElement(logoPdf)
                 End If
@@ -176,7 +178,7 @@ Partial Public Class Form1
                 AjouterCellulePDF(tableInfos, LabelDisjoncteurMonoTriphase.Text, policeNormale, BaseColor.WHITE)
 
                 AjouterCellulePDF(tableInfos, "AMPÉRAGE :", policeLabel, couleurFondEntete)
-                AjouterCellulePDF(tableInfos, LabelAmperageDisjoncteur.Text & " A", policeNormale, BaseColor.WHITE)
+                AjouterCellulePDF(tableInfos, LabelAmperageDisjoncteur.Text, policeNormale, BaseColor.WHITE)
 
                 AjouterCellulePDF(tableInfos, "SURFACE TOITURE :", policeLabel, couleurFondEntete)
                 AjouterCellulePDF(tableInfos, TextBoxSurfaceToiture.Text & " m²", policeNormale, BaseColor.WHITE)
