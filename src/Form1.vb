@@ -93,6 +93,11 @@ Partial Public Class Form1
     ''' </summary>
     Private premiereInstallationEnCours As Boolean
     ''' <summary>
+    ''' Set by Quitter and by the start-up windows before they close the program. While it is
+    ''' False, a closing by the window's cross is refused.
+    ''' </summary>
+    Private autoriserFermetureAvecCroix As Boolean
+    ''' <summary>
     ''' These three stay Nothing until the window is built. Any handler or timer that reaches
     ''' them first must test for Nothing.
     ''' </summary>
