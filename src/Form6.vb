@@ -515,7 +515,7 @@ Public Class Form6
 
         ' PVGIS aspect is 0 for south, negative for east and positive for west. Loss is a
         ' percentage and angle is the tilt in degrees.
-        sb.Append("https://re.jrc.ec.europa.eu/api/v5_3/PVcalc?")
+        sb.Append(If(Environment.GetEnvironmentVariable("URL_PVGIS"), "https://re.jrc.ec.europa.eu/api/v5_3/PVcalc") & "?")
         sb.Append("lat=")
         sb.Append(latitude.ToString(cultureInv))
         sb.Append("&lon=")
@@ -671,7 +671,7 @@ Public Class Form6
         Dim rechercheEncodee As String = Uri.EscapeDataString(recherche)
         ' limit=1 keeps only the best match, and countrycodes=fr restricts results to France,
         ' which matches the "not found in France" message.
-        Dim url As String = "https://nominatim.openstreetmap.org/search?format=jsonv2&limit=1&countrycodes=fr&accept-language=fr&q=" & rechercheEncodee
+        Dim url As String = If(Environment.GetEnvironmentVariable("URL_NOMINATIM"), "https://nominatim.openstreetmap.org/search") & "?format=jsonv2&limit=1&countrycodes=fr&accept-language=fr&q=" & rechercheEncodee
 
         Dim json As String = Await ClientHttp.GetStringAsync(url)
 
