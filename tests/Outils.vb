@@ -91,6 +91,14 @@ Public Module Outils
     End Function
 
     ''' <summary>
+    ''' Remplit la boîte d'enregistrement ou d'ouverture de fichier (celle de Mono) et la valide.
+    ''' </summary>
+    Public Sub ChoisirFichier(dialogue As Form, chemin As String)
+        Trouver(Of ComboBox)(dialogue, Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = chemin
+        Cliquer(Trouver(Of Button)(dialogue, Function(b) b.Text = "Save" OrElse b.Text = "Open"))
+    End Sub
+
+    ''' <summary>
     ''' Répond aux fenêtres modales, une étape après l'autre : chaque étape attend une fenêtre
     ''' visible dont le texte contient le motif, note ce texte et agit sur elle. L'action est
     ''' postée, pour que la minuterie continue de tourner pendant une fenêtre qu'elle ouvre.
@@ -120,6 +128,14 @@ Public Module Outils
             Return Quand(motif, Sub(f) f.DialogResult = resultat)
         End Function
 
+        ''' <summary>Tape le texte dans la zone de saisie de la fenêtre et la valide.</summary>
+        Public Function Saisir(motif As String, texte As String) As Automate
+            Return Quand(motif, Sub(f)
+                                    Trouver(Of TextBox)(f).Text = texte
+                                    f.DialogResult = DialogResult.OK
+                                End Sub)
+        End Function
+
         Public ReadOnly Property Termine As Boolean
             Get
                 Return etapes.Count = 0
@@ -131,7 +147,7 @@ Public Module Outils
             Dim ouvertes As Form() = Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
             For Each f As Form In ouvertes
                 If Not f.Visible OrElse exclues.Contains(f) Then Continue For
-                Dim texte As String = TexteDe(f)
+                Dim texte As String = f.GetType().Name & " " & TexteDe(f)
                 Dim etape = etapes.Peek()
                 If DateTime.Now > limite Then
                     Vues.Add("DÉLAI DÉPASSÉ, attendu : " & etape.Key & " ; vu : " & texte)
