@@ -125,6 +125,17 @@ Partial Public Class Form1
     End Sub
 
     Private Sub Form1_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' Application.Exit appelé depuis une fenêtre de démarrage est reporté à la fin de
+        ' Form1_Shown : sous Mono, détruire la fenêtre principale pendant une fenêtre modale
+        ' laisse tourner la boucle de messages, et le programme ne se termine jamais.
+        If demarrageEnCours AndAlso e.CloseReason = CloseReason.ApplicationExitCall Then
+            e.Cancel = True
+            For Each fenetre As Form In Application.OpenForms.OfType(Of Form)().ToArray()
+                If fenetre IsNot Me Then fenetre.Close()
+            Next
+            Return
+        End If
+
         ' La croix seule ne ferme pas : il faut passer par "Quitter".
         If e.CloseReason = CloseReason.UserClosing AndAlso Not autoriserFermetureAvecCroix Then
             e.Cancel = True

@@ -6,11 +6,18 @@ Partial Public Class Form1
 
 #Region "Démarrage et licence"
 
+    ''' <summary>
+    ''' Vrai pendant les fenêtres de démarrage (enregistrement, vérification de licence).
+    ''' </summary>
+    Private demarrageEnCours As Boolean
+
     ' ---------------------------------------------------------
     ' Au premier affichage : enregistrement à la première
     ' installation, sinon vérification de la licence.
     ' ---------------------------------------------------------
     Private Sub Form1_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+
+        demarrageEnCours = True
 
         If Not Form5.EnregistrementEstComplet() Then
             premiereInstallationEnCours = True
@@ -26,12 +33,14 @@ Partial Public Class Form1
 
             Dim verification As Task = VerifierLicenceServeurAsync()
             AfficherAProposVerificationServeur()
-
-            If autorisationServeurAccordee Then Exit Sub
         End If
 
-        ' Sans accord du serveur (annulation, fenêtre fermée par sa barre de titre...),
-        ' le logiciel se ferme.
+        demarrageEnCours = False
+
+        If autorisationServeurAccordee Then Exit Sub
+
+        ' Sans accord du serveur (première installation, refus, fenêtre fermée par sa
+        ' barre de titre...), le logiciel se ferme.
         autoriserFermetureAvecCroix = True
         Application.Exit()
 
