@@ -144,22 +144,27 @@ Public Module Outils
 
         Private Sub Minuterie_Tick(sender As Object, e As EventArgs) Handles Minuterie.Tick
             If etapes.Count = 0 Then Return
-            Dim ouvertes As Form() = Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
-            For Each f As Form In ouvertes
-                If Not f.Visible OrElse exclues.Contains(f) Then Continue For
-                Dim texte As String = f.GetType().Name & " " & TexteDe(f)
-                Dim etape = etapes.Peek()
-                If DateTime.Now > limite Then
-                    Vues.Add("DÉLAI DÉPASSÉ, attendu : " & etape.Key & " ; vu : " & texte)
-                    If f.Modal Then f.DialogResult = DialogResult.Cancel Else Application.Exit()
-                ElseIf texte.Contains(etape.Key) Then
-                    limite = DateTime.Now.AddSeconds(30)
-                    etapes.Dequeue()
-                    Vues.Add(texte)
-                    f.BeginInvoke(Sub() etape.Value.Invoke(f))
-                End If
-                Exit For
-            Next
+            Dim etape = etapes.Peek()
+            ' La fenêtre du dessus, hors de celles que le test garde pour lui.
+            Dim f As Form = Application.OpenForms.Cast(Of Form)().Reverse().FirstOrDefault(Function(x) x.Visible AndAlso Not exclues.Contains(x))
+            Dim texte As String = If(f Is Nothing, "", f.GetType().Name & " " & TexteDe(f))
+            If DateTime.Now > limite Then
+                Vues.Add("DÉLAI DÉPASSÉ, attendu : " & etape.Key & " ; vu : " & texte)
+                If f IsNot Nothing AndAlso f.Modal Then f.DialogResult = DialogResult.Cancel Else Application.Exit()
+            ElseIf f IsNot Nothing AndAlso texte.Contains(etape.Key) Then
+                limite = DateTime.Now.AddSeconds(30)
+                etapes.Dequeue()
+                Vues.Add(texte)
+                f.BeginInvoke(Sub() Agir(etape.Value, f))
+            End If
+        End Sub
+
+        Private Sub Agir(action As Action(Of Form), f As Form)
+            Try
+                action(f)
+            Catch ex As Exception
+                Vues.Add("ERREUR : " & ex.ToString())
+            End Try
         End Sub
 
         Public Sub Dispose() Implements IDisposable.Dispose
