@@ -1,13 +1,7 @@
-Imports iTextSharp.text.pdf
-
 Public Class CommandesTests
 
     Private Shared Function Montant(d As Decimal) As String
         Return d.ToString("0.00")
-    End Function
-
-    Private Shared Function FichierTemporaire(extension As String) As String
-        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
     End Function
 
     <Fact>
@@ -139,12 +133,7 @@ Public Class CommandesTests
                 Assert.True(automate.Termine)
             End Using
 
-            Dim lecteur As New PdfReader(fichier)
-            Dim contenu As String = ""
-            For page As Integer = 1 To lecteur.NumberOfPages
-                contenu &= Text.Encoding.GetEncoding(1252).GetString(lecteur.GetPageContent(page))
-            Next
-            lecteur.Close()
+            Dim contenu As String = String.Join("", PagesPdf(fichier))
             Assert.Contains("DUPONT Jean", contenu)
             Assert.Contains("(30 A)", contenu)
             Assert.DoesNotContain("30 A A", contenu)

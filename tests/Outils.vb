@@ -90,6 +90,23 @@ Public Module Outils
         Return Trouver(Of Button)(f, Function(b) b.Text = texte)
     End Function
 
+    Public Function FichierTemporaire(extension As String) As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & extension)
+    End Function
+
+    ''' <summary>
+    ''' Les opérateurs de texte de chaque page d'un PDF, non compressés.
+    ''' </summary>
+    Public Function PagesPdf(fichier As String) As String()
+        Dim lecteur As New iTextSharp.text.pdf.PdfReader(fichier)
+        Dim pages(lecteur.NumberOfPages - 1) As String
+        For i As Integer = 1 To lecteur.NumberOfPages
+            pages(i - 1) = Text.Encoding.GetEncoding(1252).GetString(lecteur.GetPageContent(i))
+        Next
+        lecteur.Close()
+        Return pages
+    End Function
+
     ''' <summary>
     ''' Remplit la boîte d'enregistrement ou d'ouverture de fichier (celle de Mono) et la valide.
     ''' </summary>

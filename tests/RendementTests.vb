@@ -1,4 +1,3 @@
-Imports iTextSharp.text.pdf
 Imports Microsoft.Web.WebView2.Core
 
 Public Class RendementTests
@@ -147,7 +146,7 @@ Public Class RendementTests
 
     <Fact>
     Public Sub Form7_AnneeDAmortissement_EtExportPDF()
-        Dim fichier As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+        Dim fichier As String = FichierTemporaire(".pdf")
         Try
             Using f7 As Form7 = Form7Ouvert(5000D), automate As New Automate(f7)
                 Cliquer(Bouton(f7, "Calculer l'amortissement"))
@@ -167,11 +166,9 @@ Public Class RendementTests
                 Assert.True(automate.Termine)
             End Using
 
-            Dim lecteur As New PdfReader(fichier)
-            Assert.Equal(2, lecteur.NumberOfPages)
-            Dim contenu As String = Text.Encoding.GetEncoding(1252).GetString(lecteur.GetPageContent(1)) &
-                                    Text.Encoding.GetEncoding(1252).GetString(lecteur.GetPageContent(2))
-            lecteur.Close()
+            Dim pages As String() = PagesPdf(fichier)
+            Assert.Equal(2, pages.Length)
+            Dim contenu As String = String.Join("", pages)
             Assert.Contains("TABLEAU D'AMORTISSEMENT", contenu)
             Assert.Contains("(Janvier)", contenu)
         Finally
