@@ -11,7 +11,7 @@ Partial Public Class Form1
     ' --- SAUVEGARDE ---
     Private Sub boutonSauvegarder_Click(sender As Object, e As EventArgs) Handles boutonSauvegarder.Click
         ' Any exception raised while collecting the fields or writing the file ends this handler
-        ' without a message.
+        ' with an error message.
         Try
 
             Dim config As New AppConfig()
@@ -45,7 +45,9 @@ Partial Public Class Form1
                     serializer.Serialize(writer, config)
                 End Using
             End If
-        Catch : End Try
+        Catch ex As Exception
+            MessageBox.Show("Erreur de sauvegarde : " & ex.Message, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
     End Sub
 
     ' --- CHARGEMENT ---

@@ -124,7 +124,7 @@ Partial Public Class Form1
     ' GESTION DE LA CONFIGURATION (XML)
     ' ==========================================================================
     Private Sub EnregistrerConfigurationAuto()
-        ' Every failure is swallowed, so a save that cannot write shows no message.
+        ' A save that cannot write shows an error message.
         Try
             Dim c As New AppConfig()
             c.Nom = TextBoxNom.Text : c.Prenom = TextBoxPrenom.Text : c.Adresse = TextBoxAdresse.Text : c.CP = TextBoxCodePostal.Text
@@ -163,7 +163,8 @@ Partial Public Class Form1
                 Dim s As New System.Xml.Serialization.XmlSerializer(GetType(AppConfig))
                 s.Serialize(writer, c)
             End Using
-        Catch
+        Catch ex As Exception
+            MessageBox.Show("Erreur de sauvegarde : " & ex.Message, "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 

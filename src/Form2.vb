@@ -6,6 +6,8 @@
 Public Class Form2
     ' Mot de passe pour déverrouiller la modification des champs protégés
     Private Const MOT_DE_PASSE_DEVERROUILLAGE As String = "durex"
+    ' Texte d'un champ que ConvertirDecimal n'a pas pu lire pendant la validation
+    Private saisieIncorrecte As String
 
     ''' <summary>
     ''' Every property must be set before the form loads, because Load copies each one into its text
@@ -208,11 +210,10 @@ Public Class Form2
         If String.IsNullOrWhiteSpace(texte) Then Return 0
         Dim resultat As Decimal
         ' Remplace la virgule par un point et supprime les espaces
-        Dim texteNormalise As String = texte.Replace(",", ".").Trim()
-        ' The return value of TryParse is ignored, so text that does not parse leaves resultat at
-        ' 0. Text with both separators, such as "1,234.50", becomes "1.234.50" after the replace,
-        ' fails to parse and gives 0.
-        Decimal.TryParse(texteNormalise, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, resultat)
+        Dim texteNormalise As String = texte.Replace(",", ".").Replace(" ", "").Trim()
+        ' Text that does not parse, such as "1,234.50" with both separators, is noted for
+        ' btnValider_Click, which then refuses to close.
+        If Not Decimal.TryParse(texteNormalise, Globalization.NumberStyles.Any, Globalization.CultureInfo.InvariantCulture, resultat) Then saisieIncorrecte = texte
         Return resultat
     End Function
 
@@ -221,6 +222,7 @@ Public Class Form2
     ''' values, so locked fields return what the caller passed in.
     ''' </summary>
     Private Sub btnValider_Click(sender As Object, e As EventArgs) Handles btnValider.Click
+        saisieIncorrecte = Nothing
         PrixOnduleur3K5 = ConvertirDecimal(textboxPrixOnduleur3K5.Text)
         PrixOnduleur15 = ConvertirDecimal(TextBoxPrixOnduleur15.Text)
         PrixOnduleur10 = ConvertirDecimal(TextBoxPrixOnduleur10.Text)
@@ -275,8 +277,13 @@ Public Class Form2
         SurfacePanneau600W = ConvertirDecimal(TextBoxSurfacePanneau600W.Text)
         SurfacePanneau700W = ConvertirDecimal(TextBoxSurfacePanneau700W.Text)
 
+        If saisieIncorrecte IsNot Nothing Then
+            MessageBox.Show("Montant incorrect : « " & saisieIncorrecte & " ».", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
+
         ' Setting DialogResult is what tells the caller of ShowDialog to read the properties. On
-        ' cancel they keep their earlier values, because they are assigned only here.
+        ' cancel, or after an incorrect amount, the caller does not read them.
         Me.DialogResult = DialogResult.OK
 
         Me.Close()

@@ -25,6 +25,8 @@ Public Class Form4
     Public Property Tri50 As Decimal = 50
     Public Property Tri60 As Decimal = 60
 
+    ' Texte d'un champ que ParseDec n'a pas pu lire pendant l'enregistrement
+    Private saisieIncorrecte As String
 
     ''' <summary>
     ''' Overwrites the designer's default texts. The properties start at 0, so the caller must set
@@ -43,6 +45,7 @@ Public Class Form4
     End Sub
 
     Private Sub BoutonEnregistrerTarifs_Click(sender As Object, e As EventArgs) Handles BoutonEnregistrerTarifs.Click
+        saisieIncorrecte = Nothing
         MoOnduleur = ParseDec(TextBoxMoOnduleur.Text)
         MoBatterie = ParseDec(TextBoxMoBatterie.Text)
         MoCoffretBatterie = ParseDec(TextBoxMoCoffretBatterie.Text)
@@ -50,6 +53,10 @@ Public Class Form4
         MoCoffretAc = ParseDec(TextBoxMoCoffretAc.Text)
         Prix3G16 = ParseDec(TextBoxPrix3G16.Text)
         Prix3G25 = ParseDec(TextBoxPrix3G25.Text)
+        If saisieIncorrecte IsNot Nothing Then
+            MessageBox.Show("Montant incorrect : « " & saisieIncorrecte & " ».", "Erreur", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return
+        End If
         ' The caller should read the properties only when ShowDialog returns OK.
         DialogResult = DialogResult.OK
         Close()
@@ -58,8 +65,8 @@ Public Class Form4
     Private Function ParseDec(t As String) As Decimal
         Dim v As Decimal
         ' Commas become dots so "27,59" and "27.59" both give 27.59; empty or unreadable text
-        ' leaves v at 0, so the price is saved as 0 without any message.
-        Decimal.TryParse(t.Replace(",", "."), NumberStyles.Any, CultureInfo.InvariantCulture, v)
+        ' is noted, and BoutonEnregistrerTarifs_Click then refuses to close.
+        If Not Decimal.TryParse(t.Replace(",", "."), NumberStyles.Any, CultureInfo.InvariantCulture, v) Then saisieIncorrecte = t
         Return v
     End Function
 End Class

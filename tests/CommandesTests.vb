@@ -8,17 +8,24 @@ Public Class CommandesTests
     Public Sub Form2_LesPrixSaisisArriventDansLeDevisEtConfigXml()
         Using f As Form1 = DevisTests.DevisComplet(), automate As New Automate(f)
             Dim prixAffiche As String = Nothing
+            Dim refuse As Boolean
             automate.Quand("Form2", Sub(w)
                                         Dim f2 = DirectCast(w, Form2)
                                         prixAffiche = f2.textboxPrixPanneauSolaire600W.Text
-                                        f2.TextBoxPrixOnduleur10.Text = "1234,5"
+                                        f2.TextBoxPrixOnduleur10.Text = "1 234,5"
+                                        ' Une faute de frappe est refusée, la fenêtre reste ouverte.
+                                        f2.TextBoxComplement6K.Text = "65O"
+                                        Cliquer(f2.btnValider)
+                                        refuse = f2.DialogResult = DialogResult.None
                                         f2.TextBoxComplement6K.Text = "650"
                                         Cliquer(f2.btnValider)
                                     End Sub)
+            automate.Repondre("Montant incorrect : « 65O »")
 
             Cliquer(f.boutonOuvrirForm2)
 
             Assert.True(automate.Termine)
+            Assert.True(refuse)
             Assert.Equal(150D.ToString(), prixAffiche)
             Assert.Equal(1234.5D, f.pOnd10)
             Assert.Equal(150D, f.pPan600)
@@ -119,6 +126,30 @@ Public Class CommandesTests
     End Sub
 
     <Fact>
+    Public Sub Sauvegarder_EcritureImpossible_EstSignalee()
+        ' Un fichier ordinaire tient lieu de dossier : le fichier choisi ne peut pas être écrit.
+        Dim fichier As String = FichierTemporaire(".txt")
+        File.WriteAllText(fichier, "")
+        Try
+            Using f As Form1 = DevisTests.DevisComplet(), automate As New Automate(f)
+                automate.Quand("Save", Sub(w) ChoisirFichier(w, Path.Combine(fichier, "CONFIG.XML")))
+                automate.Repondre("Erreur de sauvegarde")
+                Cliquer(f.boutonSauvegarder)
+                Assert.True(automate.Termine)
+
+                ' Un dossier à la place de config.xml : l'enregistrement automatique échoue aussi.
+                Directory.CreateDirectory(CheminConfig)
+                automate.Repondre("Form4").Repondre("Erreur de sauvegarde")
+                Cliquer(f.BoutonOuvrirForm4)
+                Assert.True(automate.Termine)
+            End Using
+        Finally
+            File.Delete(fichier)
+            If Directory.Exists(CheminConfig) Then Directory.Delete(CheminConfig)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub CreerPDF_ContientLeClientEtLAmperageSansDoubleUnite()
         Dim fichier As String = FichierTemporaire(".pdf")
         Try
@@ -164,19 +195,26 @@ Public Class CommandesTests
     Public Sub Form4_TarifsDansLaPrestationElectrique_Form5SOuvre()
         Using f As Form1 = DevisTests.DevisComplet(), automate As New Automate(f)
             Dim affiche As String = Nothing
+            Dim refuse As Boolean
             automate.Quand("Form4", Sub(w)
                                         Dim f4 = DirectCast(w, Form4)
                                         affiche = f4.TextBoxMoBatterie.Text
                                         f4.TextBoxMoOnduleur.Text = "250"
+                                        ' Un champ vidé est refusé, la fenêtre reste ouverte.
+                                        f4.TextBoxPrix3G16.Text = ""
+                                        Cliquer(f4.BoutonEnregistrerTarifs)
+                                        refuse = f4.DialogResult = DialogResult.None
                                         f4.TextBoxPrix3G16.Text = "4,5"
                                         Cliquer(f4.BoutonEnregistrerTarifs)
                                     End Sub)
+            automate.Repondre("Montant incorrect")
             automate.Repondre("Form5", DialogResult.Cancel)
 
             Cliquer(f.BoutonOuvrirForm4)
             Cliquer(f.Button1)
 
             Assert.True(automate.Termine)
+            Assert.True(refuse)
             Assert.Equal(150D.ToString("0.00"), affiche)
             Assert.Equal(250D, f.pMoOnd)
             ' Câbles 4,5 x 10 x 4 + 40, main d'œuvre 470 + 50.
