@@ -186,7 +186,7 @@ Partial Public Class Form1
                 AjouterCellulePDF(tableInfos, TextBoxSurfaceToiture.Text & " m²", policeNormale, BaseColor.WHITE)
 
                 AjouterCellulePDF(tableInfos, "DISTANCE EDF :", policeLabel, couleurFondEntete)
-                AjouterCellulePDF(tableInfos, LabelDistanceEdfPhotovoltaique.Text & " m", policeNormale, BaseColor.WHITE)
+                AjouterCellulePDF(tableInfos, LireNombrePDF(LabelDistanceEdfPhotovoltaique.Text).ToString("0.##") & " m", policeNormale, BaseColor.WHITE)
 
                 Dim kitTexte As String = ComboBoxKitSolaire.Text.Trim()
                 ' "Sélectionnez" is the placeholder entry and counts as no kit.

@@ -173,7 +173,9 @@ Public Class Form2
 
         ' Cancel and an empty entry both come back as String.Empty, so the caller cannot tell them
         ' apart.
-        Return If(form.ShowDialog() = DialogResult.OK, textBox.Text, String.Empty)
+        Dim saisie As String = If(form.ShowDialog() = DialogResult.OK, textBox.Text, String.Empty)
+        form.Dispose()
+        Return saisie
     End Function
 
     ''' <summary>

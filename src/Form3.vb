@@ -23,7 +23,9 @@ Public Class Form3
                 triAmperages.AddRange(New Decimal() {f.Tri10, f.Tri15, f.Tri20, f.Tri25, f.Tri30, f.Tri40, f.Tri50, f.Tri60})
             End Using
         Catch
-            ' Used when Form4 cannot be created or its values cannot be read.
+            ' Used when Form4 cannot be created or its values cannot be read. Values read before
+            ' the failure are dropped so the lists hold the fallback values only.
+            monoAmperages.Clear() : triAmperages.Clear()
             monoAmperages.AddRange(New Decimal() {15D, 30D, 45D, 60D})
             triAmperages.AddRange(New Decimal() {10D, 15D, 20D, 30D, 45D, 60D})
         End Try

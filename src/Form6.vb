@@ -459,14 +459,15 @@ Public Class Form6
 
     Private Async Sub BtnCalculerPVGIS_Click(sender As Object, e As EventArgs) Handles BtnCalculerPVGIS.Click
         Try
-            AfficherAttente("Interrogation de PVGIS en cours...")
-            ' The short delay lets the wait panel paint before the request starts.
-            Await Task.Delay(100)
-
+            ' Disabled before the wait panel pumps messages, so a double click starts one request.
             ' Finally also runs on the invalid-coordinate Exit Sub, so the wait panel is hidden
             ' and the buttons come back.
             BtnCalculerPVGIS.Enabled = False
             BtnRechercherLieu.Enabled = False
+            AfficherAttente("Interrogation de PVGIS en cours...")
+            ' The short delay lets the wait panel paint before the request starts.
+            Await Task.Delay(100)
+
             LblEtat.Text = "Interrogation de PVGIS..."
 
             Dim latitude As Double

@@ -310,9 +310,9 @@ Public Class Form7
         AddHandler nudPrixRevente.ValueChanged, AddressOf ParametreSimulationChange
         AddHandler nudEntretien.ValueChanged, AddressOf ParametreSimulationChange
         AddHandler nudConsommationEDF.ValueChanged, AddressOf ConsommationEDFChangee
-        AddHandler nudFacturesEDF.ValueChanged, AddressOf MiseAJourInformationsEDF
-        AddHandler nudRattrapageEDF.ValueChanged, AddressOf MiseAJourInformationsEDF
-        AddHandler nudAbonnementEDF.ValueChanged, AddressOf MiseAJourInformationsEDF
+        AddHandler nudFacturesEDF.ValueChanged, AddressOf ConsommationEDFChangee
+        AddHandler nudRattrapageEDF.ValueChanged, AddressOf ConsommationEDFChangee
+        AddHandler nudAbonnementEDF.ValueChanged, AddressOf ConsommationEDFChangee
     End Sub
 
     ''' <summary>
@@ -1018,13 +1018,16 @@ Public Class Form7
                 Return
             End If
 
+            ' Kept outside Try so that a failure can release the file.
+            Dim flux As FileStream = Nothing
             Try
                 AfficherAttente("Patientez, création du PDF...")
 
                 Dim document As New Document(PageSize.A4, 25, 25, 25, 25)
                 ' The file is created or overwritten as soon as the writer is obtained, before any
                 ' content is added.
-                PdfWriter.GetInstance(document, New FileStream(dialogue.FileName, FileMode.Create))
+                flux = New FileStream(dialogue.FileName, FileMode.Create)
+                PdfWriter.GetInstance(document, flux)
                 document.Open()
 
                 Dim policeTitre As Font = FontFactory.GetFont("Helvetica-Bold", 15)
@@ -1118,7 +1121,8 @@ Public Class Form7
                 MessageBox.Show("PDF enregistré avec succès :" & Environment.NewLine & dialogue.FileName, "PDF", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Catch ex As Exception
                 ' The waiting panel is hidden before the error message so it does not cover the
-                ' dialog.
+                ' dialog. Closing the stream unlocks the half-written file.
+                If flux IsNot Nothing Then flux.Dispose()
                 CacherAttente()
                 MessageBox.Show("Impossible de créer le PDF :" & vbCrLf & ex.Message, "PDF", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End Try
