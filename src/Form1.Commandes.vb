@@ -93,7 +93,7 @@ Partial Public Class Form1
     ' ==========================================================================
     ' OUVRIR LICENCE (Form5, bouton caché) : enregistrement lu par la vérification
     ' ==========================================================================
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub BoutonOuvrirForm5_Click(sender As Object, e As EventArgs) Handles BoutonOuvrirForm5.Click
         Using f As New Form5()
             f.ShowDialog(Me)
         End Using
@@ -102,7 +102,7 @@ Partial Public Class Form1
     ' ==========================================================================
     ' RENDEMENT (Form6 : PVGIS, puis Form7 : amortissement)
     ' ==========================================================================
-    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+    Private Sub BoutonOuvrirForm6_Click(sender As Object, e As EventArgs) Handles BoutonOuvrirForm6.Click
         Using f As New Form6()
             f.PuissanceInitialeKW = PuissancePanneauxKWc()
             f.InvestissementTTC = ObtenirDecimal(labelboxTotalTTC.Text)
@@ -119,7 +119,7 @@ Partial Public Class Form1
     ' ==========================================================================
     ' QUITTER ET FERMETURE
     ' ==========================================================================
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+    Private Sub BoutonQuitter_Click(sender As Object, e As EventArgs) Handles BoutonQuitter.Click
         autoriserFermetureAvecCroix = True
         Me.Close()
     End Sub

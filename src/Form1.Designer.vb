@@ -49,7 +49,7 @@ Public Partial Class Form1
         Me.Label10 = New System.Windows.Forms.Label()
         Me.labelBoxPrixDeLaPrestationPoseur = New System.Windows.Forms.Label()
         Me.labelboxTotalHt = New System.Windows.Forms.Label()
-        Me.TextBoxPrixDesMO = New System.Windows.Forms.Label()
+        Me.LabelTitreGestionLogistique = New System.Windows.Forms.Label()
         Me.boutonSauvegarder = New System.Windows.Forms.Button()
         Me.labelboxNom = New System.Windows.Forms.Label()
         Me.labelboxPrenom = New System.Windows.Forms.Label()
@@ -74,8 +74,8 @@ Public Partial Class Form1
         Me.BoutonEffacerClient = New System.Windows.Forms.Button()
         Me.PictureBoxLogo = New System.Windows.Forms.PictureBox()
         Me.GroupBox5 = New System.Windows.Forms.GroupBox()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
+        Me.BoutonOuvrirForm6 = New System.Windows.Forms.Button()
+        Me.BoutonQuitter = New System.Windows.Forms.Button()
         Me.boutonOuvrirForm3 = New System.Windows.Forms.Button()
         Me.BoutonOuvrirForm4 = New System.Windows.Forms.Button()
         Me.BoutonDeblocage = New System.Windows.Forms.Button()
@@ -117,7 +117,7 @@ Public Partial Class Form1
         Me.TextBoxDateDeConnexion = New System.Windows.Forms.TextBox()
         Me.TextBoxHeureDeConnexion = New System.Windows.Forms.TextBox()
         Me.TextBoxAutorisation = New System.Windows.Forms.TextBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.BoutonOuvrirForm5 = New System.Windows.Forms.Button()
         Me.CheckBoxPrestationPoseurPanneauxSolaire = New System.Windows.Forms.CheckBox()
         Me.CheckBoxPrestationInstallationElectrique = New System.Windows.Forms.CheckBox()
         Me.Label25 = New System.Windows.Forms.Label()
@@ -624,19 +624,19 @@ Public Partial Class Form1
         Me.labelboxTotalHt.TabIndex = 1
         Me.labelboxTotalHt.Text = "0.00"
         '
-        'TextBoxPrixDesMO
+        'LabelTitreGestionLogistique
         '
-        Me.TextBoxPrixDesMO.AutoEllipsis = True
-        Me.TextBoxPrixDesMO.AutoSize = True
-        Me.TextBoxPrixDesMO.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextBoxPrixDesMO.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.TextBoxPrixDesMO.Location = New System.Drawing.Point(1036, 944)
-        Me.TextBoxPrixDesMO.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
-        Me.TextBoxPrixDesMO.Name = "TextBoxPrixDesMO"
-        Me.TextBoxPrixDesMO.Size = New System.Drawing.Size(447, 31)
-        Me.TextBoxPrixDesMO.TabIndex = 40
-        Me.TextBoxPrixDesMO.Text = "Gestion Logistique et Administrative"
-        Me.TextBoxPrixDesMO.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LabelTitreGestionLogistique.AutoEllipsis = True
+        Me.LabelTitreGestionLogistique.AutoSize = True
+        Me.LabelTitreGestionLogistique.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LabelTitreGestionLogistique.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LabelTitreGestionLogistique.Location = New System.Drawing.Point(1036, 944)
+        Me.LabelTitreGestionLogistique.Margin = New System.Windows.Forms.Padding(4, 0, 4, 0)
+        Me.LabelTitreGestionLogistique.Name = "LabelTitreGestionLogistique"
+        Me.LabelTitreGestionLogistique.Size = New System.Drawing.Size(447, 31)
+        Me.LabelTitreGestionLogistique.TabIndex = 40
+        Me.LabelTitreGestionLogistique.Text = "Gestion Logistique et Administrative"
+        Me.LabelTitreGestionLogistique.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'boutonSauvegarder
         '
@@ -905,8 +905,8 @@ Public Partial Class Form1
         '
         Me.GroupBox5.BackColor = System.Drawing.Color.DodgerBlue
         Me.GroupBox5.Controls.Add(Me.BtnAPropos)
-        Me.GroupBox5.Controls.Add(Me.Button3)
-        Me.GroupBox5.Controls.Add(Me.Button2)
+        Me.GroupBox5.Controls.Add(Me.BoutonOuvrirForm6)
+        Me.GroupBox5.Controls.Add(Me.BoutonQuitter)
         Me.GroupBox5.Controls.Add(Me.boutonOuvrirForm3)
         Me.GroupBox5.Controls.Add(Me.boutonCharger)
         Me.GroupBox5.Controls.Add(Me.boutonOuvrirForm2)
@@ -921,27 +921,27 @@ Public Partial Class Form1
         Me.GroupBox5.TabStop = False
         Me.GroupBox5.Text = "Commande"
         '
-        'Button3
+        'BoutonOuvrirForm6
         '
-        Me.Button3.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button3.Location = New System.Drawing.Point(266, 390)
-        Me.Button3.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(200, 48)
-        Me.Button3.TabIndex = 19
-        Me.Button3.Text = "Rendement"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.BoutonOuvrirForm6.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BoutonOuvrirForm6.Location = New System.Drawing.Point(266, 390)
+        Me.BoutonOuvrirForm6.Margin = New System.Windows.Forms.Padding(4)
+        Me.BoutonOuvrirForm6.Name = "BoutonOuvrirForm6"
+        Me.BoutonOuvrirForm6.Size = New System.Drawing.Size(200, 48)
+        Me.BoutonOuvrirForm6.TabIndex = 19
+        Me.BoutonOuvrirForm6.Text = "Rendement"
+        Me.BoutonOuvrirForm6.UseVisualStyleBackColor = True
         '
-        'Button2
+        'BoutonQuitter
         '
-        Me.Button2.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Button2.Location = New System.Drawing.Point(16, 390)
-        Me.Button2.Margin = New System.Windows.Forms.Padding(4)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(200, 48)
-        Me.Button2.TabIndex = 18
-        Me.Button2.Text = "Quitter"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.BoutonQuitter.Font = New System.Drawing.Font("Microsoft Sans Serif", 10.125!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BoutonQuitter.Location = New System.Drawing.Point(16, 390)
+        Me.BoutonQuitter.Margin = New System.Windows.Forms.Padding(4)
+        Me.BoutonQuitter.Name = "BoutonQuitter"
+        Me.BoutonQuitter.Size = New System.Drawing.Size(200, 48)
+        Me.BoutonQuitter.TabIndex = 18
+        Me.BoutonQuitter.Text = "Quitter"
+        Me.BoutonQuitter.UseVisualStyleBackColor = True
         '
         'boutonOuvrirForm3
         '
@@ -1400,16 +1400,16 @@ Public Partial Class Form1
         Me.TextBoxAutorisation.TabIndex = 60
         Me.TextBoxAutorisation.Visible = False
         '
-        'Button1
+        'BoutonOuvrirForm5
         '
-        Me.Button1.Location = New System.Drawing.Point(1034, 83)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(6)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(422, 44)
-        Me.Button1.TabIndex = 62
-        Me.Button1.Text = "ouvrir licence"
-        Me.Button1.UseVisualStyleBackColor = True
-        Me.Button1.Visible = False
+        Me.BoutonOuvrirForm5.Location = New System.Drawing.Point(1034, 83)
+        Me.BoutonOuvrirForm5.Margin = New System.Windows.Forms.Padding(6)
+        Me.BoutonOuvrirForm5.Name = "BoutonOuvrirForm5"
+        Me.BoutonOuvrirForm5.Size = New System.Drawing.Size(422, 44)
+        Me.BoutonOuvrirForm5.TabIndex = 62
+        Me.BoutonOuvrirForm5.Text = "ouvrir licence"
+        Me.BoutonOuvrirForm5.UseVisualStyleBackColor = True
+        Me.BoutonOuvrirForm5.Visible = False
         '
         'CheckBoxPrestationPoseurPanneauxSolaire
         '
@@ -1500,7 +1500,7 @@ Public Partial Class Form1
         Me.Controls.Add(Me.Label25)
         Me.Controls.Add(Me.CheckBoxPrestationInstallationElectrique)
         Me.Controls.Add(Me.CheckBoxPrestationPoseurPanneauxSolaire)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.BoutonOuvrirForm5)
         Me.Controls.Add(Me.Label20)
         Me.Controls.Add(Me.BoutonOuvrirForm4)
         Me.Controls.Add(Me.BoutonDeblocage)
@@ -1511,7 +1511,7 @@ Public Partial Class Form1
         Me.Controls.Add(Me.TextBoxTable)
         Me.Controls.Add(Me.TextBoxBaseDeDonne)
         Me.Controls.Add(Me.TextBoxServeur)
-        Me.Controls.Add(Me.TextBoxPrixDesMO)
+        Me.Controls.Add(Me.LabelTitreGestionLogistique)
         Me.Controls.Add(Me.VScrollBar1)
         Me.Controls.Add(Me.LabelBoxAdresseIpPublique)
         Me.Controls.Add(Me.LabelBoxJourRestant)

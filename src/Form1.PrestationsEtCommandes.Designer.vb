@@ -13,7 +13,7 @@ Partial Class Form1
     Public WithEvents LabelAmperageDisjoncteur As System.Windows.Forms.Label
     Friend WithEvents Label17 As System.Windows.Forms.Label
     Public WithEvents LabelDistanceEdfPhotovoltaique As System.Windows.Forms.Label
-    Public WithEvents TextBoxPrixDesMO As System.Windows.Forms.Label
+    Public WithEvents LabelTitreGestionLogistique As System.Windows.Forms.Label
     Friend WithEvents Label14 As System.Windows.Forms.Label
     Friend WithEvents labelboxPrixCableHt3G16 As System.Windows.Forms.Label
     Friend WithEvents labelboxPrixDeLaPrestationElectrique As System.Windows.Forms.Label
@@ -41,8 +41,8 @@ Partial Class Form1
     Friend WithEvents TextBoxDateDeConnexion As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxHeureDeConnexion As System.Windows.Forms.TextBox
     Friend WithEvents TextBoxAutorisation As System.Windows.Forms.TextBox
-    Friend WithEvents Button1 As System.Windows.Forms.Button
-    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents BoutonOuvrirForm5 As System.Windows.Forms.Button
+    Friend WithEvents BoutonQuitter As System.Windows.Forms.Button
     Friend WithEvents labelboxPrixCableHt As System.Windows.Forms.Label
     Friend WithEvents Label23 As System.Windows.Forms.Label
     Friend WithEvents Label24 As System.Windows.Forms.Label
@@ -54,6 +54,6 @@ Partial Class Form1
     Friend WithEvents ComboBoxTvaElectricien As System.Windows.Forms.ComboBox
     Friend WithEvents ComboBoxTvaDistributeur As System.Windows.Forms.ComboBox
     Friend WithEvents Label26 As System.Windows.Forms.Label
-    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents BoutonOuvrirForm6 As System.Windows.Forms.Button
     Friend WithEvents BtnAPropos As System.Windows.Forms.Button
 End Class

@@ -211,7 +211,7 @@ Public Class CommandesTests
             automate.Repondre("Form5", DialogResult.Cancel)
 
             Cliquer(f.BoutonOuvrirForm4)
-            Cliquer(f.Button1)
+            Cliquer(f.BoutonOuvrirForm5)
 
             Assert.True(automate.Termine)
             Assert.True(refuse)
@@ -235,7 +235,7 @@ Public Class CommandesTests
             Assert.True(automate.Termine)
             Assert.False(f.IsDisposed)
 
-            Cliquer(f.Button2)
+            Cliquer(f.BoutonQuitter)
             Assert.True(f.IsDisposed)
         End Using
 

@@ -32,7 +32,7 @@ Public Class RendementTests
                                     End Sub)
             automate.Repondre("Surface envoyée dans le devis : 85")
 
-            Cliquer(f.Button3)
+            Cliquer(f.BoutonOuvrirForm6)
 
             Assert.True(automate.Termine)
             Assert.Equal(6D, puissance)
