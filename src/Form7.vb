@@ -403,8 +403,7 @@ Public Class Form7
             Return ""
         End If
 
-        Dim detail As String = Convert.ToInt32(qte.Value).ToString() & " × " & capaciteUnitaire.ToString("0") & " kWh"
-        Return detail
+        Return Convert.ToInt32(qte.Value).ToString() & " × " & capaciteUnitaire.ToString("0") & " kWh"
     End Function
 
     ''' <summary>
@@ -489,8 +488,7 @@ Public Class Form7
             Return 1D
         End If
 
-        Dim coefficient As Decimal = nudPuissancePVSimulee.Value / PuissancePVGISReferenceKW
-        Return coefficient
+        Return nudPuissancePVSimulee.Value / PuissancePVGISReferenceKW
     End Function
 
     ''' <summary>
@@ -506,13 +504,11 @@ Public Class Form7
             Return 0D
         End If
 
-        Dim production As Decimal = ProductionsMensuellesKWh(indexMois) * ObtenirCoefficientPuissancePV()
-        Return production
+        Return ProductionsMensuellesKWh(indexMois) * ObtenirCoefficientPuissancePV()
     End Function
 
     Private Function ObtenirDepenseEDFReelle() As Decimal
-        Dim depense As Decimal = nudFacturesEDF.Value + nudRattrapageEDF.Value
-        Return depense
+        Return nudFacturesEDF.Value + nudRattrapageEDF.Value
     End Function
 
     ''' <summary>
@@ -547,8 +543,7 @@ Public Class Form7
             Return 0D
         End If
 
-        Dim prixReel As Decimal = depenseEnergie / consommation
-        Return prixReel
+        Return depenseEnergie / consommation
     End Function
 
     ''' <summary>
@@ -669,10 +664,10 @@ Public Class Form7
             End If
 
             ' What the home still needs after direct PV. The battery, then the grid, cover this.
-            Dim beseinPourBatterie As Decimal = consommationMois - pvDirect
+            Dim besoinPourBatterie As Decimal = consommationMois - pvDirect
 
-            If beseinPourBatterie < 0D Then
-                beseinPourBatterie = 0D
+            If besoinPourBatterie < 0D Then
+                besoinPourBatterie = 0D
             End If
 
             ' Production not used directly. Without a battery all of it is exported. With a
@@ -684,38 +679,37 @@ Public Class Form7
             End If
 
             Dim energieBatterie As Decimal = 0D
-            Dim surplusExporte As Decimal = 0D
+            Dim energieFournieBatterie As Decimal = 0D
 
             ' All four conditions must be positive, otherwise the battery contributes nothing this
             ' month. The no-battery run always stays at zero here.
-            If utiliserBatterie AndAlso capaciteBatterieUtilisable > 0D AndAlso surplusAvantBatterie > 0D AndAlso beseinPourBatterie > 0D Then
+            If utiliserBatterie AndAlso capaciteBatterieUtilisable > 0D AndAlso surplusAvantBatterie > 0D AndAlso besoinPourBatterie > 0D Then
                 ' Allows at most one full usable cycle per day. Example: 8.5 kWh usable over 31
                 ' days caps charging at 263.5 kWh for the month.
                 Dim energieMaxParMois As Decimal = capaciteBatterieUtilisable * joursMois(indexMois)
 
                 ' Energy that must be stored so that, after losses, it meets the remaining need.
                 ' Example: a need of 110 kWh requires 122.2 kWh stored.
-                Dim disponibleDecharge As Decimal = beseinPourBatterie / rendementBatterie
+                Dim chargeNecessaire As Decimal = besoinPourBatterie / rendementBatterie
 
                 ' Charging is the smallest of the surplus, the monthly cycle limit and the stored
                 ' amount the need can absorb.
                 energieBatterie = Math.Min(surplusAvantBatterie, energieMaxParMois)
-                energieBatterie = Math.Min(energieBatterie, disponibleDecharge)
+                energieBatterie = Math.Min(energieBatterie, chargeNecessaire)
 
-                ' Despite its name, this holds the energy the battery delivers to the home after
-                ' losses. It is what the month's Batterie field and the annual Batterie total
-                ' receive.
-                surplusExporte = energieBatterie * rendementBatterie
+                ' Energy the battery delivers to the home after losses. It is what the month's
+                ' Batterie field and the annual Batterie total receive.
+                energieFournieBatterie = energieBatterie * rendementBatterie
 
                 ' The delivered energy never exceeds the need it serves.
-                If surplusExporte > beseinPourBatterie Then
-                    surplusExporte = beseinPourBatterie
+                If energieFournieBatterie > besoinPourBatterie Then
+                    energieFournieBatterie = besoinPourBatterie
                 End If
             End If
 
             ' Grid purchase is the need left after battery delivery. Without a battery it equals
             ' the full need after direct PV.
-            Dim edfTotal As Decimal = beseinPourBatterie - surplusExporte
+            Dim edfTotal As Decimal = besoinPourBatterie - energieFournieBatterie
 
             If edfTotal < 0D Then
                 edfTotal = 0D
@@ -750,7 +744,7 @@ Public Class Form7
             detailMois.Production = productionMois
             detailMois.Consommation = consommationMois
             detailMois.PVDirect = pvDirect
-            detailMois.Batterie = surplusExporte
+            detailMois.Batterie = energieFournieBatterie
             detailMois.EDF = edfTotal
             detailMois.Surplus = surplusTotal
             detailMois.Autonomie = autonomieMois
@@ -760,7 +754,7 @@ Public Class Form7
             resultat.Production += productionMois
             resultat.Consommation += consommationMois
             resultat.PVDirect += pvDirect
-            resultat.Batterie += surplusExporte
+            resultat.Batterie += energieFournieBatterie
             resultat.EDF += edfTotal
             resultat.Surplus += surplusTotal
         Next
@@ -1154,8 +1148,7 @@ Public Class Form7
         If ligne Is Nothing Then Return ""
         If ligne.Cells(nomColonne).Value Is Nothing Then Return ""
 
-        Dim valeur As String = ligne.Cells(nomColonne).Value.ToString()
-        Return valeur
+        Return ligne.Cells(nomColonne).Value.ToString()
     End Function
 
     ''' <summary>
@@ -1307,7 +1300,7 @@ Public Class Form7
             For annee As Integer = 1 To duree
                 ' Compound increase from year 1. Example: 0.25 €/kWh at 2 % gives 0.2550 in year 2
                 ' and 0.2601 in year 3.
-                Dim facteurHausse As Decimal = CType(1D + hausse, Decimal) ^ (annee - 1)
+                Dim facteurHausse As Decimal = (1D + hausse) ^ (annee - 1)
                 Dim prixAnnee As Decimal = prixKWh * facteurHausse
 
                 ' Le suivi financier de l'installation reprend le scénario complet
