@@ -12,9 +12,8 @@ Partial Public Class Form1
         ' Two columns: labels on the left and amounts on the right. The TTC row uses the bold
         ' font.
         Dim t As New iTextSharp.text.pdf.PdfPTable(2)
-        ' In iTextSharp, alignment 2 means right, so the table (40 % of the page width) sits
-        ' against the right margin.
-        t.WidthPercentage = 40 : t.HorizontalAlignment = 2
+        ' The table (40 % of the page width) sits against the right margin.
+        t.WidthPercentage = 40 : t.HorizontalAlignment = iTextSharp.text.Element.ALIGN_RIGHT
         ' "C2" formats with the current thread culture, so the currency symbol and separators
         ' follow the machine's regional settings.
         t.AddCell(New iTextSharp.text.Phrase("Total HT :", fS)) : t.AddCell(New iTextSharp.text.Phrase(ht.ToString("C2"), fS))
@@ -89,16 +88,16 @@ Partial Public Class Form1
     ''' for the power label.
     ''' </summary>
     Private Function ObtenirMontantKit() As Decimal
-        Dim outil As String = ComboBoxKitSolaire.Text
-        If outil.Contains("3.5") Then Return pComp3K5
-        If outil.Contains("6K") Then Return pComp6K
-        If outil.Contains("9K") Then Return pComp9K
-        If outil.Contains("12K") Then Return pComp12K
-        If outil.Contains("15K") Then Return pComp15K
-        If outil.Contains("20K") Then Return pComp20K
-        If outil.Contains("28K") Then Return pComp28K
-        If outil.Contains("SAV") Then Return pCompSav
-        If outil.Contains("CARPORT") Then Return pCompCarport
+        Dim kitTexte As String = ComboBoxKitSolaire.Text
+        If kitTexte.Contains("3.5") Then Return pComp3K5
+        If kitTexte.Contains("6K") Then Return pComp6K
+        If kitTexte.Contains("9K") Then Return pComp9K
+        If kitTexte.Contains("12K") Then Return pComp12K
+        If kitTexte.Contains("15K") Then Return pComp15K
+        If kitTexte.Contains("20K") Then Return pComp20K
+        If kitTexte.Contains("28K") Then Return pComp28K
+        If kitTexte.Contains("SAV") Then Return pCompSav
+        If kitTexte.Contains("CARPORT") Then Return pCompCarport
         Return 0
     End Function
 
