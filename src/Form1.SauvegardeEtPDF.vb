@@ -212,18 +212,12 @@ Partial Public Class Form1
                 Dim qCofBat As Integer = RecupererQte(comboboxQteCoffretBatterie.Text)
                 Dim qCofAc As Integer = RecupererQte(comboboxQteCoffretAc.Text)
 
-                Dim pOnd As Decimal = ObtenirPrixOnd()
-                Dim pPan As Decimal = ObtenirPrixPan()
-                Dim pBat As Decimal = ObtenirPrixBat()
-                Dim pCofPv As Decimal = ObtenirPrixCofPv()
-                Dim pCofBat As Decimal = ObtenirPrixCofBat()
-
                 ' Integer times Decimal gives a Decimal, and nothing is rounded here.
-                Dim totalOnd As Decimal = qOnd * pOnd
-                Dim totalPan As Decimal = qPan * pPan
-                Dim totalBat As Decimal = qBat * pBat
-                Dim totalCofPv As Decimal = qCofPv * pCofPv
-                Dim totalCofBat As Decimal = qCofBat * pCofBat
+                Dim totalOnd As Decimal = qOnd * ObtenirPrixOnd()
+                Dim totalPan As Decimal = qPan * ObtenirPrixPan()
+                Dim totalBat As Decimal = qBat * ObtenirPrixBat()
+                Dim totalCofPv As Decimal = qCofPv * ObtenirPrixCofPv()
+                Dim totalCofBat As Decimal = qCofBat * ObtenirPrixCofBat()
                 Dim totalCofAc As Decimal = qCofAc * ObtenirPrixCofAc()
 
                 Dim totalFraisGestion As Decimal = pPourcentageGestionKit
